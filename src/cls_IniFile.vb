@@ -1,0 +1,66 @@
+Option Strict Off
+Option Explicit On
+
+Public Class cls_IniFile
+    Private iniFileName As String
+
+    Private Declare Function GetPrivateProfileInt Lib "kernel32" Alias "GetPrivateProfileIntA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal nDefault As Integer, ByVal lpFileName As String) As Integer
+    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    ''' <summary>
+    ''' Same API with Integer parameters so 0 can be passed as NULL; with section, key and value all
+    ''' NULL it flushes the cached file to disk.
+    ''' </summary>
+    Private Declare Function FlushPrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As Integer, ByVal lpKeyName As Integer, ByVal lpString As Integer, ByVal lpFileName As String) As Integer
+
+
+    Public Sub New(ByVal cFileName As String)
+        MyBase.New()
+        iniFileName = cFileName
+    End Sub
+
+    ReadOnly Property FileName() As String
+        Get
+            Return iniFileName
+        End Get
+    End Property
+
+    Sub WriteItem(ByVal SName As String, ByVal KName As String, ByVal sString As String)
+        Dim i As Integer
+        i = WritePrivateProfileString(SName, KName, sString, iniFileName)
+    End Sub
+
+    Function GetString(ByVal SName As String, ByVal KName As String, ByVal DefaultValue As String) As String
+        Dim i, L As Integer
+        Dim sString As String
+        ' The API returns the count of characters copied; values longer than 2047 characters come
+        ' back truncated.
+        sString = Space(2048)
+        L = Len(sString)
+        i = GetPrivateProfileString(SName, KName, DefaultValue, sString, L, iniFileName)
+        ' Zero also means an empty stored value; that case returns DefaultValue too.
+        If i <> 0 Then
+            Return Left(sString, i)
+        Else
+            Return DefaultValue
+        End If
+    End Function
+
+    Sub DeleteItem(ByVal SName As String, ByVal KName As String)
+        ' A Nothing value removes the key.
+        Dim sString As String = Nothing
+        WritePrivateProfileString(SName, KName, sString, iniFileName)
+    End Sub
+
+    Sub DeleteSection(ByVal SName As String)
+        Dim i As Integer
+        ' A Nothing key removes the whole section with all its keys.
+        Dim KName As String = Nothing
+        Dim sString As String = Nothing
+        i = WritePrivateProfileString(SName, KName, sString, iniFileName)
+    End Sub
+
+    Sub FlushIniFile()
+        Call FlushPrivateProfileString(0, 0, 0, iniFileName)
+    End Sub
+End Class

@@ -1,0 +1,52 @@
+Imports System.data
+Imports System.data.OleDb
+Module mod_SetDatabase
+
+#Region " Variable Declare Space "
+
+    'Declare and Create Data Base Connecting and Operation Method
+    Public Conn As OleDbConnection
+    Public Cmd As OleDbCommand
+    Public Rd As OleDbDataReader
+
+#End Region
+
+#Region " Set Connect DataBase "
+
+    Private Sub SetDatabase(ByVal FileName As String, ByVal sql As String)
+
+        'Connect the database use OleDb Method
+        Dim demo1 = "Provider=Microsoft.Jet.OLEDB.4.0;"
+        Dim demo2 = "Data Source=" & FileName & ";"
+        Dim demo3 = "Jet OLEDB:Database Password=<database-password>"
+
+        Conn = New OleDbConnection(demo1 & demo2 & demo3)
+        Conn.Open()
+
+        Cmd = New OleDbCommand(sql, Conn)
+        Cmd.ExecuteNonQuery()
+
+    End Sub
+
+    Public Sub ReadData(ByVal dbFileName As String, ByVal SQL As String)
+
+        SetDatabase(dbFileName, SQL)
+        Rd = Cmd.ExecuteReader
+
+    End Sub
+
+    Public Sub RunSQL(ByVal dbFileName As String, ByVal SQL As String)
+
+        SetDatabase(dbFileName, SQL)
+
+    End Sub
+
+    Public Sub CloseDatabase()
+
+        Conn.Close()
+
+    End Sub
+
+#End Region
+
+End Module

@@ -1,0 +1,82 @@
+Imports System.resources
+Imports System.Globalization
+Module mod_SetLanguage
+
+    Public Sub SetLanguage(ByVal frm As Form, ByVal resLanguage As String)
+        Dim resMan As System.Resources.ResourceManager
+        Dim resSlg As String
+        Dim resCtrl As Control
+        Dim resCulInfo As CultureInfo
+
+        resMan = resources.ResourceManager.CreateFileBasedResourceManager("MyResource", _
+                 Application.StartupPath & "\Language", Nothing)
+
+        resCulInfo = New System.Globalization.CultureInfo(resLanguage)
+
+        For Each resCtrl In frm.Controls
+            If CStr(resCtrl.Tag) <> "" Then
+                resSlg = resMan.GetString(resCtrl.Tag, resCulInfo)
+                resCtrl.Text = resSlg
+            End If
+        Next
+
+        frm.Refresh()
+    End Sub
+
+    Public Sub SetLanguage(ByVal grb As GroupBox, ByVal resLanguage As String)
+        Dim resMan As System.Resources.ResourceManager
+        Dim resSlg As String
+        Dim resCtrl As Control
+        Dim resCulInfo As CultureInfo
+
+        resMan = resources.ResourceManager.CreateFileBasedResourceManager("MyResource", _
+                 Application.StartupPath & "\Language", Nothing)
+
+        resCulInfo = New System.Globalization.CultureInfo(resLanguage)
+
+        For Each resCtrl In grb.Controls
+            If CStr(resCtrl.Tag) <> "" Then
+                resSlg = resMan.GetString(resCtrl.Tag, resCulInfo)
+                resCtrl.Text = resSlg
+            End If
+        Next
+
+        grb.Refresh()
+    End Sub
+
+
+    Public Sub SetLanguageSingle(ByVal frm As Form, ByVal ctl As Control, ByVal resLanguage As String)
+
+        Dim resMan As System.Resources.ResourceManager
+        Dim resSlg As String
+        Dim resCulInfo As CultureInfo
+
+        resMan = resources.ResourceManager.CreateFileBasedResourceManager("MyResource", _
+                 Application.StartupPath & "\Language", Nothing)
+
+        resCulInfo = New System.Globalization.CultureInfo(resLanguage)
+
+        resSlg = resMan.GetString(ctl.Tag, resCulInfo)
+        ctl.Text = resSlg
+        frm.Refresh()
+
+    End Sub
+
+    Public Function GetSingleString(ByVal frm As Form, ByVal numb As String, ByVal resLanguage As String) As String
+
+        Dim resMan As System.Resources.ResourceManager
+        Dim resSlg As String
+        Dim resCulInfo As CultureInfo
+
+        resMan = resources.ResourceManager.CreateFileBasedResourceManager("MyResource", _
+                 Application.StartupPath & "\Language", Nothing)
+
+        resCulInfo = New System.Globalization.CultureInfo(resLanguage)
+
+        resSlg = resMan.GetString(numb, resCulInfo)
+
+        GetSingleString = resSlg
+
+    End Function
+
+End Module

@@ -1,0 +1,32 @@
+Module mod_SubMain
+
+    <STAThread()> _
+    Sub main()
+        'Call the first TIME to register the software
+        Dim registerForm As New frm_Register()
+        If registerForm.chkSIN = False Then
+            registerForm.ShowDialog()
+        End If
+
+
+        'Call the User Login form
+        Dim mod_login As New frm_Login()
+        mod_login.ShowDialog()
+
+        'Call the Main Form Menu and then form
+        While iRunning
+            If iState = "frm_Menu" Then
+                Dim menuForm As New frm_Menu()
+                menuForm.ShowDialog()
+            ElseIf iState = "frm_PK" Then
+                Dim pkForm = New frm_PK()
+                pkForm.ShowDialog()
+            ElseIf iState = "frm_PB" Then
+                Dim pbForm = New frm_PB()
+                pbForm.ShowDialog()
+            End If
+        End While
+
+    End Sub
+
+End Module

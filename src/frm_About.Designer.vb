@@ -24,7 +24,7 @@ Partial Public Class frm_About
     Friend WithEvents cmdOK As System.Windows.Forms.Button
     Friend WithEvents lblCopyRight As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(FrmAbout))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frm_About))
         Me.lblThanks = New System.Windows.Forms.Label
         Me.lblEmail = New System.Windows.Forms.Label
         Me.cmdOK = New System.Windows.Forms.Button

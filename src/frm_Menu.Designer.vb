@@ -22,7 +22,7 @@ Partial Public Class frm_Menu
     'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Constants))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frm_Menu))
         Me.cmdPK = New System.Windows.Forms.Button
         Me.cmdPPB = New System.Windows.Forms.Button
         Me.SuspendLayout()

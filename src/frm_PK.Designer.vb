@@ -38,7 +38,7 @@ Partial Class frm_PK
     Friend WithEvents cmdMask As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(enumLanguageNumb))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frm_PK))
         Me.trvGroupName = New System.Windows.Forms.TreeView()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.lblTitle = New System.Windows.Forms.Label()

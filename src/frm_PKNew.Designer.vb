@@ -35,7 +35,7 @@ Partial Class frm_PKNew
     Private WithEvents cboGroupName As System.Windows.Forms.ComboBox
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Dim resources As ResourceManager = New ResourceManager(GetType(Language_Number))
+        Dim resources As ResourceManager = New ResourceManager(GetType(frm_PKNew))
         Me.lblGroupName = New System.Windows.Forms.Label
         Me.lblTitle = New System.Windows.Forms.Label
         Me.lblUserName = New System.Windows.Forms.Label

@@ -28,7 +28,6 @@ Public Class frm_Register
         Dim fsToWrite As FileStream
         Dim fwriter As StreamWriter
         Dim SysInfo As String
-        SysInfo = System.IO.Path.GetDirectoryName(Environment.SystemDirectory)
         SysInfo = Environment.GetEnvironmentVariable("WINDIR")
         fsToWrite = New FileStream(SysInfo + HideFileName, FileMode.Create, FileAccess.Write)
         fwriter = New StreamWriter(fsToWrite)
@@ -45,7 +44,6 @@ Public Class frm_Register
             Dim fsToRead As FileStream
             Dim freader As StreamReader
             Dim SysInfo As String
-            SysInfo = System.IO.Path.GetDirectoryName(Environment.SystemDirectory)
             SysInfo = Environment.GetEnvironmentVariable("WINDIR")
             fsToRead = New FileStream(SysInfo + HideFileName, FileMode.Open, FileAccess.Read)
             freader = New StreamReader(fsToRead)
@@ -105,7 +103,6 @@ Public Class frm_Register
             Dim fsToWrite As FileStream
             Dim fwriter As StreamWriter
             Dim SysInfo As String
-            SysInfo = System.IO.Path.GetDirectoryName(Environment.SystemDirectory)
             SysInfo = Environment.GetEnvironmentVariable("WINDIR")
             fsToWrite = New FileStream(SysInfo + HideFileName, FileMode.Create, FileAccess.Write)
             fwriter = New StreamWriter(fsToWrite)

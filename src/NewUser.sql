@@ -1,0 +1,1 @@
+CREATE TABLE PasswordKeeper (GroupName TEXT, Title TEXT, UserName TEXT, Password TEXT, Link TEXT, Memo TEXT);

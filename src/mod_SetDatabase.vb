@@ -13,7 +13,7 @@ Module mod_SetDatabase
 
 #Region " Set Connect DataBase "
 
-    Private Sub SetDatabase(ByVal FileName As String, ByVal sql As String)
+    Private Sub SetDatabase(ByVal FileName As String, ByVal sql As String, ByVal Values() As Object)
 
         'Connect the database use OleDb Method
         Dim demo1 = "Provider=Microsoft.Jet.OLEDB.4.0;"
@@ -24,20 +24,24 @@ Module mod_SetDatabase
         Conn.Open()
 
         Cmd = New OleDbCommand(sql, Conn)
+        ' Values fill the SQL's ? placeholders in order.
+        For Each Value As Object In Values
+            Cmd.Parameters.AddWithValue("?", Value)
+        Next
         Cmd.ExecuteNonQuery()
 
     End Sub
 
-    Public Sub ReadData(ByVal dbFileName As String, ByVal SQL As String)
+    Public Sub ReadData(ByVal dbFileName As String, ByVal SQL As String, ByVal ParamArray Values() As Object)
 
-        SetDatabase(dbFileName, SQL)
+        SetDatabase(dbFileName, SQL, Values)
         Rd = Cmd.ExecuteReader
 
     End Sub
 
-    Public Sub RunSQL(ByVal dbFileName As String, ByVal SQL As String)
+    Public Sub RunSQL(ByVal dbFileName As String, ByVal SQL As String, ByVal ParamArray Values() As Object)
 
-        SetDatabase(dbFileName, SQL)
+        SetDatabase(dbFileName, SQL, Values)
 
     End Sub
 

@@ -23,11 +23,13 @@ Namespace System.Data.OleDb
 
     Public Class OleDbCommand
         Private Sqlite As SqliteCommand
+        Public ReadOnly Parameters As OleDbParameterCollection
 
         Public Sub New(ByVal sql As String, ByVal connection As OleDbConnection)
             ' Jet deletes with "DELETE * FROM", SQLite with "DELETE FROM".
             sql = Text.RegularExpressions.Regex.Replace(sql, "^\s*DELETE\s+\*\s+FROM", "DELETE FROM", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Sqlite = New SqliteCommand(sql, connection.Sqlite)
+            Parameters = New OleDbParameterCollection(Sqlite)
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
@@ -37,6 +39,19 @@ Namespace System.Data.OleDb
         Public Function ExecuteReader() As OleDbDataReader
             Return New OleDbDataReader(Sqlite.ExecuteReader())
         End Function
+    End Class
+
+    Public Class OleDbParameterCollection
+        Private Sqlite As SqliteCommand
+
+        Friend Sub New(ByVal command As SqliteCommand)
+            Sqlite = command
+        End Sub
+
+        ' Like Jet, the placeholders are ? and filled in order, so the name is not used.
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Sqlite.Parameters.Add(New SqliteParameter With {.Value = value})
+        End Sub
     End Class
 
     Public Class OleDbDataReader

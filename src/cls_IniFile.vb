@@ -12,6 +12,11 @@ Public Class cls_IniFile
     ''' NULL it flushes the cached file to disk.
     ''' </summary>
     Private Declare Function FlushPrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As Integer, ByVal lpKeyName As Integer, ByVal lpString As Integer, ByVal lpFileName As String) As Integer
+    ''' <summary>
+    ''' Same API with a 0 (NULL) key and value, which removes the section: Mono can't hand back a
+    ''' Nothing String.
+    ''' </summary>
+    Private Declare Function DeletePrivateProfileSection Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As Integer, ByVal lpString As Integer, ByVal lpFileName As String) As Integer
 
 
     Public Sub New(ByVal cFileName As String)
@@ -54,10 +59,8 @@ Public Class cls_IniFile
 
     Sub DeleteSection(ByVal SName As String)
         Dim i As Integer
-        ' A Nothing key removes the whole section with all its keys.
-        Dim KName As String = Nothing
-        Dim sString As String = Nothing
-        i = WritePrivateProfileString(SName, KName, sString, iniFileName)
+        ' A NULL key removes the whole section with all its keys.
+        i = DeletePrivateProfileSection(SName, 0, 0, iniFileName)
     End Sub
 
     Sub FlushIniFile()

@@ -79,12 +79,12 @@ Public Class frm_PK
         ' 1. Update Language Database
         currLanguage = Language
         Dim ini As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
-        ini.WriteItem("ZalvoVia_Language", "Language", currLanguage)
+        ini.WriteItem("KcMP_Language", "Language", currLanguage)
         Set_frm_PKLanguageNumb()
         ini.FlushIniFile()
 
         ' 2. Read new Language
-        currLanguage = ini.GetString("ZalvoVia_Language", "Language", "No Data Exist!")
+        currLanguage = ini.GetString("KcMP_Language", "Language", "No Data Exist!")
 
         ' 3. Form Language display
         SetLanguage(Me, currLanguage)       ' Form style Language display

@@ -242,6 +242,8 @@ Line1:  CloseDatabase()
 
         Dim Form As New frm_PKNew
         Form.ShowDialog()
+        ' Mono raises no Activated when a dialog closes.
+        frm_PK_Activated(Me, New System.EventArgs)
 
     End Sub
 
@@ -296,6 +298,7 @@ Line1:  CloseDatabase()
         currEditRecord = lblTitle.Text
         Dim Form As New frm_PKEdit
         Form.ShowDialog()
+        frm_PK_Activated(Me, New System.EventArgs)
 
     End Sub
 

@@ -1,0 +1,156 @@
+Imports System.Diagnostics
+Imports System.Reflection
+Imports System.Threading
+
+Public Class PasswordKeeperTests
+    Private ReadOnly Database As String
+
+    Public Sub New()
+        Reset("alice", "secret1")
+        Database = DataFile("alice.mdb")
+        RunSQL(Database, "INSERT INTO PasswordKeeper VALUES ('Mail', 'Bob''s mail', 'bob', 'pw1', 'http://mail.example', 'memo')")
+        RunSQL(Database, "INSERT INTO PasswordKeeper VALUES ('Web', 'Forum', 'me', 'pw2', 'http://forum.example', '')")
+        CloseDatabase()
+    End Sub
+
+    Private Function Titles() As List(Of String)
+        Dim found As New List(Of String)
+        ReadData(Database, "SELECT Title FROM PasswordKeeper ORDER BY Title")
+        Do While Rd.Read()
+            found.Add(Rd("Title"))
+        Loop
+        CloseDatabase()
+        Return found
+    End Function
+
+    Private Function Tree(ByVal keeper As frm_PK) As String()
+        Return keeper.trvGroupName.Nodes.Cast(Of TreeNode).Select(Function(group) group.Text & ":" & String.Join(",", group.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))).ToArray()
+    End Function
+
+    ''' <summary>Frm_PK shown, with the record that has this title selected.</summary>
+    Private Function Keeper(ByVal title As String) As frm_PK
+        Dim form = Shown(New frm_PK())
+        form.trvGroupName.SelectedNode = form.trvGroupName.Nodes.Cast(Of TreeNode).SelectMany(Function(group) group.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = title)
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub TreeShowsTheGroupsWithTheirTitlesAndASelectedRecord()
+        Dim form = Keeper("Bob's mail")
+        Assert.Equal({" Mail:Bob's mail", " Web:Forum"}, Tree(form))
+        Assert.Equal({"Bob's mail", "bob", "pw1", "http://mail.example", "memo"}, {form.lblTitle.Text, form.txtUserName.Text, form.txtUserPwd.Text, form.llbLink.Text, form.txtMemo.Text})
+        Assert.Equal("*"c, form.txtUserPwd.PasswordChar)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewRecordsAreCountedAndShowInTheTreeWhenTheDialogCloses()
+        Dim form = Shown(New frm_PK())
+        Dim status As String = Nothing
+        Dim messages = Run(Sub() form.mnuiNew.PerformClick(), onDialog:=
+            Sub(f)
+                Dim values = {"Mail", "Work", "w", "p'w", "http://work.example"}
+                Dim fields = {"cboGroupName", "txtTitle", "txtUserName", "txtUserPwd", "txtLink"}
+                For i As Integer = 0 To 4
+                    f.Controls(fields(i)).Text = values(i)
+                Next
+                f.Controls("cboGroupName").Text = ""
+                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
+                For i As Integer = 0 To 4
+                    f.Controls(fields(i)).Text = values(i)
+                Next
+                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
+                f.Controls("cboGroupName").Text = "Bank"
+                f.Controls("txtTitle").Text = "Savings"
+                f.Controls("txtUserName").Text = "me"
+                f.Controls("txtUserPwd").Text = "pw3"
+                f.Controls("txtLink").Text = "http://bank.example"
+                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
+                status = DirectCast(f, frm_PKNew).lblStatus.Text
+                f.Close()
+            End Sub)
+        Assert.Equal({"Please enter the group name"}, messages)
+        Assert.Equal("Record added: 2", status)
+        Assert.Equal({" Bank:Savings", " Mail:Bob's mail,Work", " Web:Forum"}, Tree(form))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EditIsSavedOnlyAfterAChange()
+        Dim form = Keeper("Bob's mail")
+        Dim savedBefore As Boolean = True
+        Run(Sub() form.mnuiEdit.PerformClick(), onDialog:=
+            Sub(f)
+                Dim edit = DirectCast(f, frm_PKEdit)
+                savedBefore = edit.cmdSave.Enabled
+                edit.txtTitle.Text = "Bob's new mail"
+                edit.cmdSave.PerformClick()
+                edit.Close()
+            End Sub)
+        Assert.False(savedBefore)
+        Assert.Equal({"Bob's new mail", "Forum"}, Titles())
+        Assert.Equal({" Mail:Bob's new mail", " Web:Forum"}, Tree(form))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheRecordAfterYes()
+        Dim form = Keeper("Bob's mail")
+        Assert.Equal({"Are you sure delete?"}, Run(Sub() form.mnuiDelete.PerformClick(), MsgBoxResult.Yes))
+        Assert.Equal({"Forum"}, Titles())
+        Assert.Equal({" Web:Forum"}, Tree(form))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnMaskShowsThePasswordAndMaskHidesItAgain()
+        Dim form = Keeper("Forum")
+        form.cmdMask.PerformClick()
+        Assert.Equal(ChrW(0), form.txtUserPwd.PasswordChar)
+        Assert.Equal("&Mask", form.cmdMask.Text)
+        form.cmdMask.PerformClick()
+        Assert.Equal("*"c, form.txtUserPwd.PasswordChar)
+        Assert.Equal("&UnMask", form.cmdMask.Text)
+        form.Close()
+    End Sub
+
+    ''' <summary>The addresses the browser stand-in was asked to open while act ran.</summary>
+    Private Function Opened(ByVal act As Action) As String()
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("IEXPLORE_LOG", log)
+        act()
+        Dim waited As Integer = 0
+        Do While New FileInfo(log).Length = 0 AndAlso waited < 5000
+            Thread.Sleep(100)
+            waited += 100
+        Loop
+        Thread.Sleep(200)
+        Return File.ReadAllLines(log).Distinct().ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ClickingTheLinkOpensItInTheBrowser()
+        Dim form = Keeper("Forum")
+        Dim click = GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Equal({"http://forum.example"}, Opened(Sub() click.Invoke(form.llbLink, {New LinkLabelLinkClickedEventArgs(form.llbLink.Links(0))})))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub F9OpensTheLinkOfTheSelectedRecord()
+        Dim form = Keeper("Forum")
+        Assert.Equal({"http://forum.example"}, Opened(
+            Sub()
+                Process.Start("xdotool", "keydown F9").WaitForExit()
+                Try
+                    For i As Integer = 1 To 12
+                        Application.DoEvents()
+                        Thread.Sleep(50)
+                    Next
+                Finally
+                    Process.Start("xdotool", "keyup F9").WaitForExit()
+                End Try
+            End Sub))
+        form.Close()
+    End Sub
+End Class

@@ -74,7 +74,6 @@ Public Class LoginTests
         Run(Sub() form.cmdChangePwd.PerformClick(), onDialog:=Sub(f) DirectCast(f, frm_ChangePwd).cmdCancel.PerformClick())
         Assert.Equal("secret1", Decryption(StoredPassword("alice")))
 
-        form.txtUserPwd.Text = "secret1"
         Dim messages = Run(Sub() form.cmdChangePwd.PerformClick(), onDialog:=
             Sub(f)
                 Dim change = DirectCast(f, frm_ChangePwd)

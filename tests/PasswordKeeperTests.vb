@@ -49,23 +49,16 @@ Public Class PasswordKeeperTests
         Dim status As String = Nothing
         Dim messages = Run(Sub() form.mnuiNew.PerformClick(), onDialog:=
             Sub(f)
-                Dim values = {"Mail", "Work", "w", "p'w", "http://work.example"}
-                Dim fields = {"cboGroupName", "txtTitle", "txtUserName", "txtUserPwd", "txtLink"}
-                For i As Integer = 0 To 4
-                    f.Controls(fields(i)).Text = values(i)
-                Next
-                f.Controls("cboGroupName").Text = ""
-                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
-                For i As Integer = 0 To 4
-                    f.Controls(fields(i)).Text = values(i)
-                Next
-                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
-                f.Controls("cboGroupName").Text = "Bank"
-                f.Controls("txtTitle").Text = "Savings"
-                f.Controls("txtUserName").Text = "me"
-                f.Controls("txtUserPwd").Text = "pw3"
-                f.Controls("txtLink").Text = "http://bank.example"
-                DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
+                Dim add = Sub(values As String())
+                              Dim fields = {"cboGroupName", "txtTitle", "txtUserName", "txtUserPwd", "txtLink"}
+                              For i As Integer = 0 To 4
+                                  f.Controls(fields(i)).Text = values(i)
+                              Next
+                              DirectCast(f, frm_PKNew).cmdAdd.PerformClick()
+                          End Sub
+                add({"", "Work", "w", "p'w", "http://work.example"})
+                add({"Mail", "Work", "w", "p'w", "http://work.example"})
+                add({"Bank", "Savings", "me", "pw3", "http://bank.example"})
                 status = DirectCast(f, frm_PKNew).lblStatus.Text
                 f.Close()
             End Sub)

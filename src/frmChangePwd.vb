@@ -5,6 +5,8 @@ Partial Public Class frm_ChangePwd
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Mono loses client height when ControlBox is set after ClientSize: give the designed size again.
+        Me.ClientSize = New System.Drawing.Size(258, 103)
 
     End Sub
 

@@ -18,6 +18,8 @@ Public Class frm_Register
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' Mono loses client height when ControlBox is set after ClientSize: give the designed size again.
+        Me.ClientSize = New System.Drawing.Size(322, 119)
     End Sub
 
     ''' <summary>

@@ -74,9 +74,12 @@ Public Class LoginTests
         Run(Sub() form.cmdChangePwd.PerformClick(), onDialog:=Sub(f) DirectCast(f, frm_ChangePwd).cmdCancel.PerformClick())
         Assert.Equal("secret1", Decryption(StoredPassword("alice")))
 
+        Dim bottom, height As Integer
         Dim messages = Run(Sub() form.cmdChangePwd.PerformClick(), onDialog:=
             Sub(f)
                 Dim change = DirectCast(f, frm_ChangePwd)
+                bottom = change.cmdCancel.Bottom
+                height = change.ClientSize.Height
                 change.txtNewPwd.Text = "abc"
                 change.txtConfirmPwd.Text = "abc"
                 change.cmdOK.PerformClick()
@@ -86,6 +89,7 @@ Public Class LoginTests
                 change.txtConfirmPwd.Text = "newpass1"
                 change.cmdOK.PerformClick()
             End Sub)
+        Assert.InRange(bottom, 1, height)
         Assert.Equal({"Password can not less than 6 character", "Confirm Password doesn't match New Password, Please try again!"}, messages)
         Assert.Equal("newpass1", Decryption(StoredPassword("alice")))
 

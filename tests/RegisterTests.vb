@@ -11,6 +11,7 @@ Public Class RegisterTests
         Dim register As New frm_Register()
         Assert.False(register.chkSIN())
         Shown(register)
+        Assert.InRange(register.cmdCancel.Bottom, 1, register.ClientSize.Height)
         Assert.Equal("20 days left", register.lblDayLeft.Text)
         register.Close()
         Assert.Equal({"", "", Format(Now, "dd-MMM,yyyy"), "20"}, File.ReadAllLines(Trial))

@@ -60,6 +60,7 @@ Partial Public Class frm_About
 
         FormText = objRM.GetString(Me.Text, objCulture)
         Me.Text = FormText
+        objRM.ReleaseAllResources()
     End Sub
 
 

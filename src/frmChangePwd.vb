@@ -23,7 +23,7 @@ Partial Public Class frm_ChangePwd
     End Enum
 
     Private Sub Set_frm_ChangeLanguage(ByVal Language As String)
-        If Language = "resEnglish" Then
+        If Language = "en" Then
             Exit Sub
         Else
             Me.Visible = False
@@ -64,6 +64,7 @@ Partial Public Class frm_ChangePwd
 
         FormText = objRM.GetString(Me.Text, objCulture)
         Me.Text = FormText
+        objRM.ReleaseAllResources()
     End Sub
 
 

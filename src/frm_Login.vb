@@ -68,6 +68,7 @@ Public Class frm_Login
         mnuHelp.Text = strLanguage
         strLanguage = rsm.GetString(mnuHelpAbout.Text, ci)
         mnuHelpAbout.Text = strLanguage
+        rsm.ReleaseAllResources()
     End Sub
 #End Region
 #Region "Menu Programme"

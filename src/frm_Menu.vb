@@ -61,6 +61,7 @@ Partial Public Class frm_Menu
         Dim ci As New System.Globalization.CultureInfo(Language)
         Lngstr = rm.GetString(Me.Text, ci)
         Me.Text = Lngstr
+        rm.ReleaseAllResources()
     End Sub
 
 

@@ -106,6 +106,7 @@ Public Class frm_PK
 
         strText = rm.GetString(mnuiDelete.Text, ci)     ' 2.3 Ctrl & Menu display text
         mnuiDelete.Text = strText
+        rm.ReleaseAllResources()
 
     End Sub
 

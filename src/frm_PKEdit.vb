@@ -82,6 +82,7 @@ Partial Public Class frm_PKEdit
         cinfo = New System.Globalization.CultureInfo(Language)
         TempText = myResourceManager.GetString(Me.Text, cinfo)
         Me.Text = TempText
+        myResourceManager.ReleaseAllResources()
     End Sub
 #End Region
 

@@ -86,6 +86,7 @@ Public Class frm_PKNew
         fLanguageCulture = New CultureInfo(Language)
         sTempString = ResourceFile.GetString(Me.Text, fLanguageCulture)
         Me.Text = sTempString
+        ResourceFile.ReleaseAllResources()
 
     End Sub
 

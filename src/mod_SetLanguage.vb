@@ -19,6 +19,7 @@ Module mod_SetLanguage
                 resCtrl.Text = resSlg
             End If
         Next
+        resMan.ReleaseAllResources()
 
         frm.Refresh()
     End Sub
@@ -40,6 +41,7 @@ Module mod_SetLanguage
                 resCtrl.Text = resSlg
             End If
         Next
+        resMan.ReleaseAllResources()
 
         grb.Refresh()
     End Sub
@@ -58,6 +60,7 @@ Module mod_SetLanguage
 
         resSlg = resMan.GetString(ctl.Tag, resCulInfo)
         ctl.Text = resSlg
+        resMan.ReleaseAllResources()
         frm.Refresh()
 
     End Sub
@@ -74,6 +77,7 @@ Module mod_SetLanguage
         resCulInfo = New System.Globalization.CultureInfo(resLanguage)
 
         resSlg = resMan.GetString(numb, resCulInfo)
+        resMan.ReleaseAllResources()
 
         GetSingleString = resSlg
 

@@ -2,12 +2,12 @@ Module mod_ShellExecute
 
 
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" _
-               (ByVal hWnd As Long, _
+               (ByVal hWnd As IntPtr, _
                 ByVal lpOperation As String, _
                 ByVal lpFile As String, _
                 ByVal lpParameters As String, _
                 ByVal lpDirectory As String, _
-                ByVal nShowCmd As Long) As Long
+                ByVal nShowCmd As Integer) As IntPtr
 
     Public Const ERROR_BAD_FORMAT As Integer = 11
     Public Const SE_ERR_ACCESSDENIED As Integer = 5

@@ -18,12 +18,15 @@ Module mod_SubMain
             If iState = "frm_Menu" Then
                 Dim menuForm As New frm_Menu()
                 menuForm.ShowDialog()
+                menuForm.Dispose()
             ElseIf iState = "frm_PK" Then
                 Dim pkForm = New frm_PK()
                 pkForm.ShowDialog()
+                pkForm.Dispose()
             ElseIf iState = "frm_PB" Then
                 Dim pbForm = New frm_PB()
                 pbForm.ShowDialog()
+                pbForm.Dispose()
             End If
         End While
 

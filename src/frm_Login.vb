@@ -178,12 +178,12 @@ Public Class frm_Login
                 Dim KcIniFileX As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
                 KcIniFileX.FlushIniFile()
                 KcIniFileX.DeleteSection(currUserName)
-                Kill(Application.StartupPath & "\Data\" & cboUserName.Text & ".mdb")
+                Kill(Application.StartupPath & "\Data\" & currUserName & ".mdb")
+                cboUserName.Items.Remove(currUserName)
                 cboUserName.Text = ""
                 txtUserPwd.Text = ""
                 currUserName = ""
                 currUserPwd = ""
-                cboUserName.Items.RemoveAt(cboUserName.SelectedIndex)
                 Call Set_ButtonEnable(False)
             Else
                 MsgBox("Password Invaild")
@@ -220,7 +220,7 @@ Public Class frm_Login
         Next
     End Sub
     Private Sub cmdChangePwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangePwd.Click
-        If txtUserPwd.Text = Decryption(currUserPwd) And currUserPwd <> "" Then
+        If currUserPwd <> "" AndAlso txtUserPwd.Text = Decryption(currUserPwd) Then
             Dim i As New frm_ChangePwd()
             Call SetLanguage(i, currLanguage)
             i.ShowDialog()
@@ -240,7 +240,7 @@ Public Class frm_Login
         txtUserPwd.Focus()
     End Sub
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        If txtUserPwd.Text = Decryption(currUserPwd) And currUserPwd <> "" Then
+        If currUserPwd <> "" AndAlso txtUserPwd.Text = Decryption(currUserPwd) Then
             iState = "frm_Menu"
             iRunning = True
             Me.Close()

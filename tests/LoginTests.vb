@@ -54,16 +54,22 @@ Public Class LoginTests
 
     <Fact>
     Public Sub DeleteUserTakesTheRightPassword()
-        Reset("alice", "secret1", "bob", "bobpass")
+        Reset("alice", "secret1", "bob", "bobpass", "carol", "carolpw")
         Dim form = Login("bob", "wrongpw")
         Assert.Equal({"Are you sure delete?", "Password Invaild"}, Run(Sub() form.cmdDeleteUser.PerformClick(), MsgBoxResult.Yes))
         Assert.NotEqual("", StoredPassword("bob"))
+        ' A name typed over the selected one: the user whose password was given goes, database and all.
+        form.cboUserName.Text = "zed"
         form.txtUserPwd.Text = "bobpass"
         Assert.Equal({"Are you sure delete?"}, Run(Sub() form.cmdDeleteUser.PerformClick(), MsgBoxResult.Yes))
         Assert.Equal("", StoredPassword("bob"))
         Assert.False(File.Exists(DataFile("bob.mdb")))
-        Assert.Equal({"alice"}, form.cboUserName.Items.Cast(Of String))
+        Assert.Equal({"alice", "carol"}, form.cboUserName.Items.Cast(Of String))
         Assert.Equal("secret1", Decryption(StoredPassword("alice")))
+        iRunning = False
+        Assert.Equal({"Password Invalid"}, Run(Sub() form.cmdOK.PerformClick()))
+        Assert.Equal({"Password Invalid"}, Run(Sub() form.cmdChangePwd.PerformClick()))
+        Assert.False(iRunning)
         form.Close()
     End Sub
 

@@ -313,11 +313,12 @@ Line1:  CloseDatabase()
 
         ' The 500 ms timer polls the keys. Only one key acts per tick, with F7 first. A key held
         ' across ticks sends again. SendKeys reads + ^ % ~ ( ) { } [ ] as key codes, not literal
-        ' text.
+        ' text; + ^ % ~ go in braces to be typed as they are (Mono's SendKeys refuses the others
+        ' in braces).
         If (GetAsyncKeyState(Keys.F7) <> 0) Then
-            SendKeys.Send(txtUserName.Text)
+            SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(txtUserName.Text, "[+^%~]", "{$0}"))
         ElseIf (GetAsyncKeyState(Keys.F8) <> 0) Then
-            SendKeys.Send(txtUserPwd.Text)
+            SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(txtUserPwd.Text, "[+^%~]", "{$0}"))
         ElseIf (GetAsyncKeyState(Keys.F9) <> 0) Then
             Dim pro As Process = New Process()
             Dim vari As String = llbLink.Text

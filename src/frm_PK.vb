@@ -210,9 +210,9 @@ Line1:  CloseDatabase()
         Dim strTitle As String
         strTitle = trvGroupName.SelectedNode.Text
 
-        ' Single quotes are doubled so the title stays inside the SQL literal. Only the first row
-        ' with this Title is shown.
-        ReadData(Application.StartupPath & "\Data\" & currUserName & ".mdb", "SELECT * FROM PasswordKeeper WHERE Title = '" & Replace(strTitle, "'", "''") & "'")
+        ' The group and the title pick the row, as other groups may hold the same Title.
+        currEditGroup = Mid(trvGroupName.SelectedNode.Parent.Text, 2)
+        ReadData(Application.StartupPath & "\Data\" & currUserName & ".mdb", "SELECT * FROM PasswordKeeper WHERE GroupName = ? AND Title = ?", currEditGroup, strTitle)
         ' If no row matches, the field reads fail and are skipped under Resume Next, which leaves
         ' the fields blank.
         Rd.Read()
@@ -270,9 +270,9 @@ Line1:  CloseDatabase()
 
         If MsgBox(GetSingleString(Me, "5007", currLanguage), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Try
-                ' Every row sharing this Title is deleted, not just the one on display.
-                Dim strSQL As String = "DELETE * FROM PasswordKeeper WHERE Title = '" & Replace(lblTitle.Text, "'", "''") & "'"
-                RunSQL(Application.StartupPath & "\Data\" & currUserName & ".mdb", strSQL)
+                ' Only the row on display is deleted: its group and title.
+                Dim strSQL As String = "DELETE * FROM PasswordKeeper WHERE GroupName = ? AND Title = ?"
+                RunSQL(Application.StartupPath & "\Data\" & currUserName & ".mdb", strSQL, currEditGroup, lblTitle.Text)
                 CloseDatabase()
 
                 lblTitle.Text = ""

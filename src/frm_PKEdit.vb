@@ -96,7 +96,7 @@ Partial Public Class frm_PKEdit
         Loop
         Call CloseDatabase()
         '- For Edit Data -
-        Call ReadData(Application.StartupPath & "\Data\" & currUserName & ".mdb", "SELECT * FROM PasswordKeeper WHERE Title = '" & Replace(currEditRecord, "'", "''") & "'")
+        Call ReadData(Application.StartupPath & "\Data\" & currUserName & ".mdb", "SELECT * FROM PasswordKeeper WHERE GroupName = ? AND Title = ?", currEditGroup, currEditRecord)
         Rd.Read()
         cboGroupName.Text = Rd.Item("GroupName")
         txtTitle.Text = Rd.Item("Title")
@@ -122,11 +122,14 @@ Partial Public Class frm_PKEdit
                                 "[GroupName] = '" & Replace(Trim(cboGroupName.Text), "'", "''") & "', " & _
                                 "Title = '" & Replace(Trim(txtTitle.Text), "'", "''") & "', " & _
                                 "[UserName] = '" & Replace(Trim(txtUserName.Text), "'", "''") & "', " & _
-                                "[Password] = '" & Replace(Trim(txtUserPwd.Text), "'", "''") & "', " & _
+                                "[Password] = '" & Replace(txtUserPwd.Text, "'", "''") & "', " & _
                                 "[Link] = '" & Replace(Trim(txtLink.Text), "'", "''") & "', " & _
                                 "[Memo] = '" & Replace(Trim(txtMemo.Text), "'", "''") & "'" & _
-                                " WHERE Title = '" & Replace(currEditRecord, "'", "''") & "'"
-            RunSQL(Application.StartupPath & "\Data\" & currUserName & ".mdb", strSQL)
+                                " WHERE GroupName = ? AND Title = ?"
+            RunSQL(Application.StartupPath & "\Data\" & currUserName & ".mdb", strSQL, currEditGroup, currEditRecord)
+            ' A further Save finds the row under what was just stored.
+            currEditGroup = Trim(cboGroupName.Text)
+            currEditRecord = Trim(txtTitle.Text)
             Saved = True
             frm_PK_Refresh = True
             cmdSave.Enabled = False

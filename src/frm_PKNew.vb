@@ -129,7 +129,7 @@ Public Class frm_PKNew
             ' Single quotes are doubled so each value stays inside its SQL string literal. With no
             ' column list, the values must follow the table's column order: group, title, user
             ' name, password, link, memo.
-            sSQL = "INSERT INTO PasswordKeeper VALUES ('" & Replace(Trim(cboGroupName.Text), "'", "''") & "','" & Replace(Trim(txtTitle.Text), "'", "''") & "','" & Replace(Trim(txtUserName.Text), "'", "''") & "','" & Replace(Trim(txtUserPwd.Text), "'", "''") & "','" & Replace(Trim(txtLink.Text), "'", "''") & "','" & Replace(Trim(txtMemo.Text), "'", "''") & "')"
+            sSQL = "INSERT INTO PasswordKeeper VALUES ('" & Replace(Trim(cboGroupName.Text), "'", "''") & "','" & Replace(Trim(txtTitle.Text), "'", "''") & "','" & Replace(Trim(txtUserName.Text), "'", "''") & "','" & Replace(txtUserPwd.Text, "'", "''") & "','" & Replace(Trim(txtLink.Text), "'", "''") & "','" & Replace(Trim(txtMemo.Text), "'", "''") & "')"
             RunSQL(Application.StartupPath & "\Data\" & currUserName & ".mdb", sSQL)
             ' A new group name is added to the list only once. The jump past the Add still clears
             ' the fields.

@@ -7,6 +7,8 @@ Module mod_PublicVariable
     Public iRunning As Boolean
     Public iState As String
     Public currEditRecord As String
+    ' Group of the record frm_PK shows; with currEditRecord (its Title) it picks one row.
+    Public currEditGroup As String
 
     Public frm_PK_Refresh As Boolean
     Public frm_PB_Refresh As Boolean

@@ -10,6 +10,7 @@ Public Class PasswordKeeperTests
         Database = DataFile("alice.mdb")
         RunSQL(Database, "INSERT INTO PasswordKeeper VALUES ('Mail', 'Bob''s mail', 'bob', 'pw1', 'http://mail.example', 'memo')")
         RunSQL(Database, "INSERT INTO PasswordKeeper VALUES ('Web', 'Forum', 'me', 'pw2', 'http://forum.example', '')")
+        RunSQL(Database, "INSERT INTO PasswordKeeper VALUES ('Web', 'Bob''s mail', 'x', 'a+b', 'http://x.example', '')")
         CloseDatabase()
     End Sub
 
@@ -37,8 +38,10 @@ Public Class PasswordKeeperTests
     <Fact>
     Public Sub TreeShowsTheGroupsWithTheirTitlesAndASelectedRecord()
         Dim form = Keeper("Bob's mail")
-        Assert.Equal({" Mail:Bob's mail", " Web:Forum"}, Tree(form))
+        Assert.Equal({" Mail:Bob's mail", " Web:Bob's mail,Forum"}, Tree(form))
         Assert.Equal({"Bob's mail", "bob", "pw1", "http://mail.example", "memo"}, {form.lblTitle.Text, form.txtUserName.Text, form.txtUserPwd.Text, form.llbLink.Text, form.txtMemo.Text})
+        form.trvGroupName.SelectedNode = form.trvGroupName.Nodes(1).Nodes(0)
+        Assert.Equal({"Bob's mail", "x"}, {form.lblTitle.Text, form.txtUserName.Text})
         Assert.Equal("*"c, form.txtUserPwd.PasswordChar)
         form.Close()
     End Sub
@@ -64,7 +67,7 @@ Public Class PasswordKeeperTests
             End Sub)
         Assert.Equal({"Please enter the group name"}, messages)
         Assert.Equal("Record added: 2", status)
-        Assert.Equal({" Bank:Savings", " Mail:Bob's mail,Work", " Web:Forum"}, Tree(form))
+        Assert.Equal({" Bank:Savings", " Mail:Bob's mail,Work", " Web:Bob's mail,Forum"}, Tree(form))
         form.Close()
     End Sub
 
@@ -78,11 +81,15 @@ Public Class PasswordKeeperTests
                 savedBefore = edit.cmdSave.Enabled
                 edit.txtTitle.Text = "Bob's new mail"
                 edit.cmdSave.PerformClick()
+                edit.txtMemo.Text = "new memo"
+                edit.cmdSave.PerformClick()
                 edit.Close()
             End Sub)
         Assert.False(savedBefore)
-        Assert.Equal({"Bob's new mail", "Forum"}, Titles())
-        Assert.Equal({" Mail:Bob's new mail", " Web:Forum"}, Tree(form))
+        Assert.Equal({"Bob's mail", "Bob's new mail", "Forum"}, Titles())
+        Assert.Equal({" Mail:Bob's new mail", " Web:Bob's mail,Forum"}, Tree(form))
+        form.trvGroupName.SelectedNode = form.trvGroupName.Nodes(0).Nodes(0)
+        Assert.Equal("new memo", form.txtMemo.Text)
         form.Close()
     End Sub
 
@@ -90,8 +97,8 @@ Public Class PasswordKeeperTests
     Public Sub DeleteRemovesTheRecordAfterYes()
         Dim form = Keeper("Bob's mail")
         Assert.Equal({"Are you sure delete?"}, Run(Sub() form.mnuiDelete.PerformClick(), MsgBoxResult.Yes))
-        Assert.Equal({"Forum"}, Titles())
-        Assert.Equal({" Web:Forum"}, Tree(form))
+        Assert.Equal({"Bob's mail", "Forum"}, Titles())
+        Assert.Equal({" Web:Bob's mail,Forum"}, Tree(form))
         form.Close()
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class frm_About
         cmdOK_Text = 3004
     End Enum
 
-    Private Sub Set_frm_PBLanguage(ByVal Language As String)
+    Private Sub Set_frm_AboutLanguage(ByVal Language As String)
         If Language = "en" Then
             Exit Sub
         Else
@@ -65,7 +65,7 @@ Partial Public Class frm_About
 
 
     Private Sub frm_About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Set_frm_PBLanguage(currLanguage)
+        Set_frm_AboutLanguage(currLanguage)
         ' Appended after translation, so the suffix is never looked up.
         Me.Text = Me.Text & " KcMemory Pad v1.1 Build #01"
 

@@ -221,9 +221,9 @@ Public Class frm_Login
     End Sub
     Private Sub cmdChangePwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChangePwd.Click
         If currUserPwd <> "" AndAlso txtUserPwd.Text = Decryption(currUserPwd) Then
-            Dim i As New frm_ChangePwd()
-            Call SetLanguage(i, currLanguage)
-            i.ShowDialog()
+            Dim fChangePwd As New frm_ChangePwd()
+            Call SetLanguage(fChangePwd, currLanguage)
+            fChangePwd.ShowDialog()
             If currChangePwd <> "" Then
                 currUserPwd = currChangePwd
                 currChangePwd = Encryption(currChangePwd)

@@ -7,7 +7,7 @@ Partial Public Class frm_Menu
     ''' <summary>
     ''' These numbers match the designer Tag strings and act as caption lookup keys.
     ''' </summary>
-    Private Enum Constants
+    Private Enum frm_MenuNumber
         frmMenu_Text = 1002
 
         cmdPK_Text = 3006
@@ -36,9 +36,9 @@ Partial Public Class frm_Menu
     Private Sub Set_frm_MenuLanguageNumb()
         ' The caption becomes its numeric key so rm.GetString(Me.Text) below finds the
         ' translation, so this must run before that lookup.
-        Me.Text = CStr(Constants.frmMenu_Text)
-        cmdPK.Tag = Constants.cmdPK_Text
-        cmdPPB.Tag = Constants.cmdPPB_Text
+        Me.Text = CStr(frm_MenuNumber.frmMenu_Text)
+        cmdPK.Tag = frm_MenuNumber.cmdPK_Text
+        cmdPPB.Tag = frm_MenuNumber.cmdPPB_Text
     End Sub
 
     Private Sub Update_frm_MenuLanguage(ByVal Language As String)

@@ -241,8 +241,8 @@ Line1:  CloseDatabase()
         ' Activated reloads the tree only if this flag is True when focus comes back to this form.
         frm_PK_Refresh = False
 
-        Dim Form As New frm_PKNew
-        Form.ShowDialog()
+        Dim fPKNew As New frm_PKNew
+        fPKNew.ShowDialog()
         ' Mono raises no Activated when a dialog closes.
         frm_PK_Activated(Me, New System.EventArgs)
 
@@ -297,8 +297,8 @@ Line1:  CloseDatabase()
 
         frm_PK_Refresh = False
         currEditRecord = lblTitle.Text
-        Dim Form As New frm_PKEdit
-        Form.ShowDialog()
+        Dim fPKEdit As New frm_PKEdit
+        fPKEdit.ShowDialog()
         frm_PK_Activated(Me, New System.EventArgs)
 
     End Sub

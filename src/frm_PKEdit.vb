@@ -69,14 +69,14 @@ Partial Public Class frm_PKEdit
     End Sub
     Private Sub Update_frm_PKEditLanguage(ByVal Language As String)
         currLanguage = Language
-        Dim cls_IniFile1 As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
+        Dim ini As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
         Dim TempText As String
         Dim myResourceManager As Resources.ResourceManager
         Dim cinfo As System.Globalization.CultureInfo
-        cls_IniFile1.WriteItem("KcMP_Language", "Language", currLanguage)
+        ini.WriteItem("KcMP_Language", "Language", currLanguage)
         Set_frm_PKEditLanguageNumb()
-        cls_IniFile1.FlushIniFile()
-        currLanguage = cls_IniFile1.GetString("KcMP_Language", "Language", "No Data Exist!")
+        ini.FlushIniFile()
+        currLanguage = ini.GetString("KcMP_Language", "Language", "No Data Exist!")
         SetLanguage(Me, currLanguage)
         myResourceManager = Resources.ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath & "\Language", Nothing)
         cinfo = New System.Globalization.CultureInfo(Language)
@@ -133,8 +133,8 @@ Partial Public Class frm_PKEdit
             Saved = True
             frm_PK_Refresh = True
             cmdSave.Enabled = False
-        Catch eX1 As Exception
-            MsgBox(eX1.Message)
+        Catch ex As Exception
+            MsgBox(ex.Message)
             txtTitle.Focus()
             Exit Sub
         End Try

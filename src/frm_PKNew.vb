@@ -15,7 +15,7 @@ Public Class frm_PKNew
         cmdCancel_Text = 3005
     End Enum
 
-    Dim k As Integer
+    Dim AddedCount As Integer
 
     Public Sub New()
         MyBase.New()
@@ -158,8 +158,8 @@ Exit_For:
         CloseDatabase()
         ' Counts records added since the dialog opened. After the third add the status shows the
         ' message followed by " 3".
-        k = k + 1
-        lblStatus.Text = GetSingleString(Me, "5006", currLanguage) + " " + CStr(k)
+        AddedCount = AddedCount + 1
+        lblStatus.Text = GetSingleString(Me, "5006", currLanguage) + " " + CStr(AddedCount)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

@@ -54,7 +54,7 @@ Module mod_EncryptDecrypt
 
     Private Function pwdChkValid(ByVal pwd As String) As Boolean
         Dim TempCheck As Integer
-        Dim strTmp1 As Integer
+        Dim TempAscii As Integer
 
 
         If Len(pwd) < 6 Then
@@ -66,8 +66,8 @@ Module mod_EncryptDecrypt
         End If
 
         For TempCheck = 1 To Len(pwd)
-            strTmp1 = Asc(Mid(pwd, TempCheck, 1))
-            If strTmp1 < pwdLowRange Or strTmp1 > pwdHigRange Then
+            TempAscii = Asc(Mid(pwd, TempCheck, 1))
+            If TempAscii < pwdLowRange Or TempAscii > pwdHigRange Then
                 MsgBox("Password only can be Alphabet, Numeric or Symbol")
                 Return (False)
             End If
@@ -78,7 +78,7 @@ Module mod_EncryptDecrypt
     End Function
 
     Private Function pwdAddRange(ByVal pwd As String) As String
-        Dim TempCounter, TempString As Integer
+        Dim TempCounter, TempAscii As Integer
         Dim TempPassword As String
 
         For TempCounter = 1 To Len(pwd)
@@ -86,8 +86,8 @@ Module mod_EncryptDecrypt
             'Shift the ascii value up by pwdRange
             'if value is above 111 mirror it back into the low range
             If Asc(Mid(pwd, TempCounter, 1)) > 111 Then
-                TempString = pwdLowRange + (pwdHigRange - Asc(Mid(pwd, TempCounter, 1)))
-                TempPassword = TempPassword & Chr(TempString)
+                TempAscii = pwdLowRange + (pwdHigRange - Asc(Mid(pwd, TempCounter, 1)))
+                TempPassword = TempPassword & Chr(TempAscii)
             Else
                 TempPassword = TempPassword & Chr(Asc(Mid(pwd, TempCounter, 1)) + pwdRange)
             End If

@@ -16,11 +16,11 @@ Module mod_SetDatabase
     Private Sub SetDatabase(ByVal FileName As String, ByVal sql As String, ByVal Values() As Object)
 
         'Connect the database use OleDb Method
-        Dim demo1 = "Provider=Microsoft.Jet.OLEDB.4.0;"
-        Dim demo2 = "Data Source=" & FileName & ";"
-        Dim demo3 = "Jet OLEDB:Database Password=<database-password>"
+        Dim strProvider = "Provider=Microsoft.Jet.OLEDB.4.0;"
+        Dim strDataSource = "Data Source=" & FileName & ";"
+        Dim strPassword = "Jet OLEDB:Database Password=<database-password>"
 
-        Conn = New OleDbConnection(demo1 & demo2 & demo3)
+        Conn = New OleDbConnection(strProvider & strDataSource & strPassword)
         Conn.Open()
 
         Cmd = New OleDbCommand(sql, Conn)

@@ -10,8 +10,8 @@ Module mod_SubMain
 
 
         'Call the User Login form
-        Dim mod_login As New frm_Login()
-        mod_login.ShowDialog()
+        Dim loginForm As New frm_Login()
+        loginForm.ShowDialog()
 
         'Call the Main Form Menu and then form
         While iRunning

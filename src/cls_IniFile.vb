@@ -31,18 +31,16 @@ Public Class cls_IniFile
     End Property
 
     Sub WriteItem(ByVal SName As String, ByVal KName As String, ByVal sString As String)
-        Dim i As Integer
-        i = WritePrivateProfileString(SName, KName, sString, iniFileName)
+        WritePrivateProfileString(SName, KName, sString, iniFileName)
     End Sub
 
     Function GetString(ByVal SName As String, ByVal KName As String, ByVal DefaultValue As String) As String
-        Dim i, L As Integer
+        Dim i As Integer
         Dim sString As String
         ' The API returns the count of characters copied; values longer than 2047 characters come
         ' back truncated.
         sString = Space(2048)
-        L = Len(sString)
-        i = GetPrivateProfileString(SName, KName, DefaultValue, sString, L, iniFileName)
+        i = GetPrivateProfileString(SName, KName, DefaultValue, sString, Len(sString), iniFileName)
         ' Zero also means an empty stored value; that case returns DefaultValue too.
         If i <> 0 Then
             Return Left(sString, i)
@@ -53,14 +51,12 @@ Public Class cls_IniFile
 
     Sub DeleteItem(ByVal SName As String, ByVal KName As String)
         ' A Nothing value removes the key.
-        Dim sString As String = Nothing
-        WritePrivateProfileString(SName, KName, sString, iniFileName)
+        WritePrivateProfileString(SName, KName, Nothing, iniFileName)
     End Sub
 
     Sub DeleteSection(ByVal SName As String)
-        Dim i As Integer
         ' A NULL key removes the whole section with all its keys.
-        i = DeletePrivateProfileSection(SName, 0, 0, iniFileName)
+        DeletePrivateProfileSection(SName, 0, 0, iniFileName)
     End Sub
 
     Sub FlushIniFile()

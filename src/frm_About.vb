@@ -37,7 +37,6 @@ Partial Public Class frm_About
     End Sub
 
     Private Sub Update_frm_AboutLanguage(ByVal Language As String)
-        Dim FormText As String
         Dim objRM As System.Resources.ResourceManager
         Dim objCulture As System.Globalization.CultureInfo
 
@@ -58,8 +57,7 @@ Partial Public Class frm_About
 
         objCulture = New System.Globalization.CultureInfo(Language)
 
-        FormText = objRM.GetString(Me.Text, objCulture)
-        Me.Text = FormText
+        Me.Text = objRM.GetString(Me.Text, objCulture)
         objRM.ReleaseAllResources()
     End Sub
 

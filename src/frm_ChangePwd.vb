@@ -41,7 +41,6 @@ Partial Public Class frm_ChangePwd
     End Sub
 
     Private Sub Update_frm_ChangePwdLanguage(ByVal Language As String)
-        Dim FormText As String
         Dim objRM As System.Resources.ResourceManager
         Dim objCulture As System.Globalization.CultureInfo
 
@@ -62,8 +61,7 @@ Partial Public Class frm_ChangePwd
         ' Language must be a valid culture name, or this constructor throws.
         objCulture = New System.Globalization.CultureInfo(Language)
 
-        FormText = objRM.GetString(Me.Text, objCulture)
-        Me.Text = FormText
+        Me.Text = objRM.GetString(Me.Text, objCulture)
         objRM.ReleaseAllResources()
     End Sub
 

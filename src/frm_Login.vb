@@ -53,21 +53,13 @@ Public Class frm_Login
         Call SetLanguage(GroupBox1, currLanguage)
         Dim rsm As System.Resources.ResourceManager = System.Resources.ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath & "\Language", Nothing)
         Dim ci As System.Globalization.CultureInfo = New System.Globalization.CultureInfo(Language)
-        Dim strLanguage As String
-        strLanguage = rsm.GetString(Me.Text, ci)
-        Me.Text = strLanguage
-        strLanguage = rsm.GetString(mnuLanguage.Text, ci)
-        mnuLanguage.Text = strLanguage
-        strLanguage = rsm.GetString(mnuLanguageEng.Text, ci)
-        mnuLanguageEng.Text = strLanguage
-        strLanguage = rsm.GetString(mnuLanguageTC.Text, ci)
-        mnuLanguageTC.Text = strLanguage
-        strLanguage = rsm.GetString(mnuLanguageSC.Text, ci)
-        mnuLanguageSC.Text = strLanguage
-        strLanguage = rsm.GetString(mnuHelp.Text, ci)
-        mnuHelp.Text = strLanguage
-        strLanguage = rsm.GetString(mnuHelpAbout.Text, ci)
-        mnuHelpAbout.Text = strLanguage
+        Me.Text = rsm.GetString(Me.Text, ci)
+        mnuLanguage.Text = rsm.GetString(mnuLanguage.Text, ci)
+        mnuLanguageEng.Text = rsm.GetString(mnuLanguageEng.Text, ci)
+        mnuLanguageTC.Text = rsm.GetString(mnuLanguageTC.Text, ci)
+        mnuLanguageSC.Text = rsm.GetString(mnuLanguageSC.Text, ci)
+        mnuHelp.Text = rsm.GetString(mnuHelp.Text, ci)
+        mnuHelpAbout.Text = rsm.GetString(mnuHelpAbout.Text, ci)
         rsm.ReleaseAllResources()
     End Sub
 #End Region
@@ -225,7 +217,6 @@ Public Class frm_Login
             Call SetLanguage(fChangePwd, currLanguage)
             fChangePwd.ShowDialog()
             If currChangePwd <> "" Then
-                currUserPwd = currChangePwd
                 currChangePwd = Encryption(currChangePwd)
                 Dim KcIniFileX As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
                 KcIniFileX.FlushIniFile()

@@ -1,7 +1,4 @@
 Option Strict Off
-Imports System.IO
-Imports Microsoft.Win32
-Imports VB = Microsoft.VisualBasic
 Partial Public Class frm_Menu
 
     ''' <summary>
@@ -36,14 +33,14 @@ Partial Public Class frm_Menu
     Private Sub Set_frm_MenuLanguageNumb()
         ' The caption becomes its numeric key so rm.GetString(Me.Text) below finds the
         ' translation, so this must run before that lookup.
-        Me.Text = CStr(frm_MenuNumber.frmMenu_Text)
+        Me.Text = frm_MenuNumber.frmMenu_Text
         cmdPK.Tag = frm_MenuNumber.cmdPK_Text
         cmdPPB.Tag = frm_MenuNumber.cmdPPB_Text
     End Sub
 
     Private Sub Update_frm_MenuLanguage(ByVal Language As String)
         currLanguage = Language
-        Dim Lngstr As String, strSec As String = "KcMP_Language", strKey As String = "Language"
+        Dim strSec As String = "KcMP_Language", strKey As String = "Language"
         '--------------------------Write Language-->Ini File --------------------------
         Dim INIFile As New cls_IniFile(Application.StartupPath + "\Data\Login.ini")
         INIFile.WriteItem(strSec, strKey, currLanguage)
@@ -59,8 +56,7 @@ Partial Public Class frm_Menu
         '--------------------------GET form caption text -->Resources File-------------
         Dim rm As System.Resources.ResourceManager = System.Resources.ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath + "\Language", Nothing)
         Dim ci As New System.Globalization.CultureInfo(Language)
-        Lngstr = rm.GetString(Me.Text, ci)
-        Me.Text = Lngstr
+        Me.Text = rm.GetString(Me.Text, ci)
         rm.ReleaseAllResources()
     End Sub
 
@@ -75,13 +71,13 @@ Partial Public Class frm_Menu
     Private Sub cmdPK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPK.Click
         iRunning = True
         ' Records which form to open after this menu closes.
-        iState = ("frm_PK")
+        iState = "frm_PK"
         Me.Close()
     End Sub
 
     Private Sub cmdPPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPPB.Click
         iRunning = True
-        iState = ("frm_PB")
+        iState = "frm_PB"
         Me.Close()
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.Globalization
 Imports System.Resources
 
@@ -93,19 +92,14 @@ Public Class frm_PK
         ' 4. Form in Coding Language display
         Dim rm As ResourceManager = ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath & "\Language", Nothing)
         Dim ci As New CultureInfo(Language)
-        Dim strText As String
 
-        strText = rm.GetString(Me.Text, ci)     ' 1. form text display
-        Me.Text = strText                       ' UI Prompt Message
+        Me.Text = rm.GetString(Me.Text, ci)     ' 1. form text display
 
-        strText = rm.GetString(mnuiNew.Text, ci)     ' 2.1 Ctrl & Menu display text
-        mnuiNew.Text = strText
+        mnuiNew.Text = rm.GetString(mnuiNew.Text, ci)     ' 2.1 Ctrl & Menu display text
 
-        strText = rm.GetString(mnuiEdit.Text, ci)     ' 2.2 Ctrl & Menu display text
-        mnuiEdit.Text = strText
+        mnuiEdit.Text = rm.GetString(mnuiEdit.Text, ci)     ' 2.2 Ctrl & Menu display text
 
-        strText = rm.GetString(mnuiDelete.Text, ci)     ' 2.3 Ctrl & Menu display text
-        mnuiDelete.Text = strText
+        mnuiDelete.Text = rm.GetString(mnuiDelete.Text, ci)     ' 2.3 Ctrl & Menu display text
         rm.ReleaseAllResources()
 
     End Sub
@@ -304,9 +298,7 @@ Line1:  CloseDatabase()
     End Sub
 
     Private Sub llbLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbLink.LinkClicked
-        Dim pro As Process = New Process()
-        Dim vari As String = llbLink.Text
-        Process.Start("C:\Program Files\Internet Explorer\IEXPLORE.EXE", vari)
+        Process.Start("C:\Program Files\Internet Explorer\IEXPLORE.EXE", llbLink.Text)
     End Sub
 
     Private Sub tmrHotkey_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrHotkey.Tick
@@ -320,9 +312,7 @@ Line1:  CloseDatabase()
         ElseIf (GetAsyncKeyState(Keys.F8) <> 0) Then
             SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(txtUserPwd.Text, "[+^%~]", "{$0}"))
         ElseIf (GetAsyncKeyState(Keys.F9) <> 0) Then
-            Dim pro As Process = New Process()
-            Dim vari As String = llbLink.Text
-            Process.Start("C:\Program Files\Internet Explorer\IEXPLORE.EXE", vari)
+            Process.Start("C:\Program Files\Internet Explorer\IEXPLORE.EXE", llbLink.Text)
         End If
 
     End Sub

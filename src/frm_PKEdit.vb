@@ -1,5 +1,3 @@
-Imports RalviVo.cls_IniFile
-
 Partial Public Class frm_PKEdit
 
     Public Sub New()
@@ -70,7 +68,6 @@ Partial Public Class frm_PKEdit
     Private Sub Update_frm_PKEditLanguage(ByVal Language As String)
         currLanguage = Language
         Dim ini As New cls_IniFile(Application.StartupPath & "\Data\Login.ini")
-        Dim TempText As String
         Dim myResourceManager As Resources.ResourceManager
         Dim cinfo As System.Globalization.CultureInfo
         ini.WriteItem("KcMP_Language", "Language", currLanguage)
@@ -80,8 +77,7 @@ Partial Public Class frm_PKEdit
         SetLanguage(Me, currLanguage)
         myResourceManager = Resources.ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath & "\Language", Nothing)
         cinfo = New System.Globalization.CultureInfo(Language)
-        TempText = myResourceManager.GetString(Me.Text, cinfo)
-        Me.Text = TempText
+        Me.Text = myResourceManager.GetString(Me.Text, cinfo)
         myResourceManager.ReleaseAllResources()
     End Sub
 #End Region

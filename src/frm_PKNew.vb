@@ -64,7 +64,6 @@ Public Class frm_PKNew
     End Sub
 
     Private Sub Update_frm_PKNewLanguage(ByVal Language As String)
-        Dim sTempString As String
         Dim fLanguageCulture As CultureInfo
 
         currLanguage = Language
@@ -84,8 +83,7 @@ Public Class frm_PKNew
 
         Dim ResourceFile As ResourceManager = ResourceManager.CreateFileBasedResourceManager("MyResource", Application.StartupPath & "\Language", Nothing)
         fLanguageCulture = New CultureInfo(Language)
-        sTempString = ResourceFile.GetString(Me.Text, fLanguageCulture)
-        Me.Text = sTempString
+        Me.Text = ResourceFile.GetString(Me.Text, fLanguageCulture)
         ResourceFile.ReleaseAllResources()
 
     End Sub

@@ -1,4 +1,3 @@
-Imports System.data
 Imports System.data.OleDb
 Module mod_SetDatabase
 

@@ -1,10 +1,8 @@
-Imports System.resources
 Imports System.Globalization
 Module mod_SetLanguage
 
     Public Sub SetLanguage(ByVal frm As Form, ByVal resLanguage As String)
         Dim resMan As System.Resources.ResourceManager
-        Dim resSlg As String
         Dim resCtrl As Control
         Dim resCulInfo As CultureInfo
 
@@ -15,8 +13,7 @@ Module mod_SetLanguage
 
         For Each resCtrl In frm.Controls
             If CStr(resCtrl.Tag) <> "" Then
-                resSlg = resMan.GetString(resCtrl.Tag, resCulInfo)
-                resCtrl.Text = resSlg
+                resCtrl.Text = resMan.GetString(resCtrl.Tag, resCulInfo)
             End If
         Next
         resMan.ReleaseAllResources()
@@ -26,7 +23,6 @@ Module mod_SetLanguage
 
     Public Sub SetLanguage(ByVal grb As GroupBox, ByVal resLanguage As String)
         Dim resMan As System.Resources.ResourceManager
-        Dim resSlg As String
         Dim resCtrl As Control
         Dim resCulInfo As CultureInfo
 
@@ -37,8 +33,7 @@ Module mod_SetLanguage
 
         For Each resCtrl In grb.Controls
             If CStr(resCtrl.Tag) <> "" Then
-                resSlg = resMan.GetString(resCtrl.Tag, resCulInfo)
-                resCtrl.Text = resSlg
+                resCtrl.Text = resMan.GetString(resCtrl.Tag, resCulInfo)
             End If
         Next
         resMan.ReleaseAllResources()
@@ -50,7 +45,6 @@ Module mod_SetLanguage
     Public Sub SetLanguageSingle(ByVal frm As Form, ByVal ctl As Control, ByVal resLanguage As String)
 
         Dim resMan As System.Resources.ResourceManager
-        Dim resSlg As String
         Dim resCulInfo As CultureInfo
 
         resMan = resources.ResourceManager.CreateFileBasedResourceManager("MyResource", _
@@ -58,8 +52,7 @@ Module mod_SetLanguage
 
         resCulInfo = New System.Globalization.CultureInfo(resLanguage)
 
-        resSlg = resMan.GetString(ctl.Tag, resCulInfo)
-        ctl.Text = resSlg
+        ctl.Text = resMan.GetString(ctl.Tag, resCulInfo)
         resMan.ReleaseAllResources()
         frm.Refresh()
 

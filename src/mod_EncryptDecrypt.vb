@@ -49,7 +49,7 @@ Module mod_EncryptDecrypt
 
     Private Function pwdRandomChar() As String
         Randomize()
-        pwdRandomChar = Chr(CInt(Int(94 * Rnd() + 33)))
+        pwdRandomChar = Chr(CInt(Int(94 * Rnd() + pwdLowRange)))
     End Function
 
     Private Function pwdChkValid(ByVal pwd As String) As Boolean
@@ -60,7 +60,7 @@ Module mod_EncryptDecrypt
         If Len(pwd) < 6 Then
             MsgBox("Password can not less then 6 Character")
             Return (False)
-        ElseIf Len(pwd) > 30 Then
+        ElseIf Len(pwd) > pwdMaxLng Then
             MsgBox("Password can not longer than 30 Character")
             Return (False)
         End If

@@ -112,7 +112,7 @@ Public Class frm_Login
     End Sub
     Private Sub cmdNewUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewUser.Click
         Try
-            Dim cmdSet As Short
+            Dim ItemIndex As Short
             Call Set_ButtonEnable(True)
             If cmdNewUser.Tag = frm_LoginNumber.cmdNewUser_Text Then
                 cmdNewUser.Tag = frm_LoginNumber.cmdAddUser_Text
@@ -134,8 +134,8 @@ Public Class frm_Login
                     SendKeys.Send("{Home}+{End}")
                     Exit Sub
                 End If
-                For cmdSet = 0 To cboUserName.Items.Count - 1
-                    If cboUserName.Text = cboUserName.Items(cmdSet) Then
+                For ItemIndex = 0 To cboUserName.Items.Count - 1
+                    If cboUserName.Text = cboUserName.Items(ItemIndex) Then
                         MsgBox("User Name has been using, try another one!")
                         cboUserName.Focus()
                         SendKeys.Send("{Home}+{End}")
@@ -201,10 +201,10 @@ Public Class frm_Login
         If cboUserName.Text = "" Then Call Set_ButtonEnable(True)
     End Sub
     Private Sub cboUserName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUserName.Leave
-        Dim cmdSet As Short
-        For cmdSet = 0 To cboUserName.Items.Count - 1
-            If cboUserName.Text = cboUserName.Items(cmdSet) Then
-                cboUserName.SelectedIndex = cmdSet
+        Dim ItemIndex As Short
+        For ItemIndex = 0 To cboUserName.Items.Count - 1
+            If cboUserName.Text = cboUserName.Items(ItemIndex) Then
+                cboUserName.SelectedIndex = ItemIndex
                 currUserName = cboUserName.Text
                 Call Set_ButtonEnable(False)
                 Exit For
